@@ -507,7 +507,6 @@ Partial Public Class frmMain
 
             rstr = "Rec: "
 
-            rstr &= tstr
             tstr = "  ID:" & String.Format("{0:X8}h", var.ID)
             rstr &= tstr
 

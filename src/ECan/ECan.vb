@@ -103,12 +103,6 @@ Namespace ECan
         <FieldOffset(0)> _
         <MarshalAs(UnmanagedType.ByValArray, SizeConst:=8)> _
         Dim c As Byte()
-        <FieldOffset(0)> _
-        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=8)> _
-        Dim s As UInt16()
-        <FieldOffset(0)> _
-        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=8)> _
-        Dim l As UInteger()
     End Structure
 #End Region
 

@@ -77,7 +77,7 @@ Public NotInheritable Class ECANDll
     ''' treats a returned len above zero as one frame.
     ''' </summary>
     <DllImport("ECanUsb.dll", EntryPoint:="canReadT")> _
-    Public Shared Function CanReadT(ByVal Handle As UInt32, ByVal mChanel As UInt32, ByRef msg As CMSG_T, ByRef len As UInt32, ByVal overlppd As Overlapped) As ECANStatus
+    Public Shared Function CanReadT(ByVal Handle As UInt32, ByVal mChanel As UInt32, ByRef msg As CMSG_T, ByRef len As UInt32, <MarshalAs(UnmanagedType.IUnknown)> ByVal overlppd As Overlapped) As ECANStatus
     End Function
 
     ''' <summary>
@@ -123,7 +123,7 @@ Public NotInheritable Class ECANDll
     ''' Reads events with the same len and Overlapped pattern as CanReadT.
     ''' </summary>
     <DllImport("ECanUsb.dll", EntryPoint:="canReadEvent")> _
-    Public Shared Function CanReadEvent(ByVal Handle As UInt32, ByVal mChanel As UInt32, ByRef msg As EVMSG, ByRef len As UInt32, ByVal overlppd As Overlapped) As ECANStatus
+    Public Shared Function CanReadEvent(ByVal Handle As UInt32, ByVal mChanel As UInt32, ByRef msg As EVMSG, ByRef len As UInt32, <MarshalAs(UnmanagedType.IUnknown)> ByVal overlppd As Overlapped) As ECANStatus
     End Function
 End Class
 End Namespace
