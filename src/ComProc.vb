@@ -126,6 +126,7 @@ Public Class ComProc
         Dim k As Integer = 0
         Dim sendLen As UInt32
         Dim handle As UInteger
+        Dim tail As UInteger = gSendMsgBufTail
         ' Nothing is queued, so CanSend is not called.
         If gSendMsgBufHead = gSendMsgBufTail Then
             Return
@@ -149,6 +150,9 @@ Public Class ComProc
         Status = ECan.ECANDll.CanSend(handle, 1, MsgArrays, sendLen)
 
         If Status = ECan.ECANStatus.PCAN_ERROR_OK Then
+        Else
+            ' A refused batch stays queued and goes out on a later call.
+            gSendMsgBufTail = tail
         End If
 
     End Sub

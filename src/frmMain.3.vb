@@ -172,6 +172,7 @@ Partial Public Class frmMain
         ' loop runs slen \ 4 + 1 times, so "AT+NAME?" (8 characters) sends "AT+N", "AME?" and an
         ' empty frame 2. An empty string still sends frame 0.
         For n As Integer = 0 To slen \ 4
+            ReDim mCode(7)
             mCode(7) = gHDSN(0)
             mCode(0) = 3
             mCode(1) = n
@@ -197,7 +198,7 @@ Partial Public Class frmMain
                 End If
             Else
                 MsgBox("Write para error")
-
+                Exit Sub
             End If
         Next
         ' Command 4 closes the sequence and carries the total length in byte 1. slen is stored in
@@ -332,24 +333,28 @@ Partial Public Class frmMain
         BlueTestMode(1) 'goto test mode
         BlueComm("AT") 'check connect
         If mWaitAtAck("OK" & vbCrLf) <> True Then
+            isUpLoad = False
             MsgBox("Communication over time")
             Exit Sub
         End If
         BlueComm("AT+NAME?") 'get blue name
         If mWaitAtAck("OK" & vbCrLf) <> True Then
+            isUpLoad = False
             MsgBox("Communication over time")
             Exit Sub
         End If
         ' Takes the first line of the reply and drops its first six characters.
         BlueName = atAck.Split(vbCrLf)(0)
-        If BlueName.Length > 2 Then
+        If BlueName.Length > 5 Then
             BlueName = BlueName.Substring(6, BlueName.Length - 6)
         Else
+            isUpLoad = False
             MsgBox("data error")
             Exit Sub
         End If
         BlueComm("AT+PSWD?") 'get bluepassword
         If mWaitAtAck("OK" & vbCrLf) <> True Then
+            isUpLoad = False
             MsgBox("Communication over time")
             Exit Sub
         End If
@@ -357,6 +362,7 @@ Partial Public Class frmMain
         BluePSWD = BluePSWD.Substring(6, BluePSWD.Length - 6)
         BlueComm("AT+ADDR?") 'get bulleaddress
         If mWaitAtAck("OK" & vbCrLf) <> True Then
+            isUpLoad = False
             MsgBox("Communication over time")
             Exit Sub
         End If
@@ -372,7 +378,7 @@ Partial Public Class frmMain
         isUpLoad = False
         isHaveData = True
         newListViewCan1()
-        GetCanPara()
+        If GetCanPara() = False Then Exit Sub
         Me.ListViewCan1.Items(0).SubItems(1).Text = mCanBaud.ToString()
         Me.ListViewCan1.Items(1).SubItems(1).Text = mCanMode.ToString()
         ' Val reads the leading number of mType. "302" shows the enable flag that GetCanPara
@@ -403,11 +409,13 @@ Partial Public Class frmMain
         BlueTestMode(1)
         BlueComm("AT")
         If mWaitAtAck("OK") <> True Then
+            isUpLoad = False
             MsgBox("Communication over time")
             Exit Sub
         End If
         BlueComm("AT+NAME")
         If mWaitAtAck("OK") <> True Then
+            isUpLoad = False
             MsgBox("Communication over time")
             Exit Sub
         End If
@@ -416,6 +424,7 @@ Partial Public Class frmMain
         If BlueName.Length > 8 Then
             BlueName = BlueName.Substring(8, BlueName.Length - 8)
         Else
+            isUpLoad = False
             MsgBox("data error")
             Exit Sub
         End If
@@ -431,7 +440,7 @@ Partial Public Class frmMain
         isUpLoad = False
         isHaveData = True
         newListViewCan1()
-        GetCanPara()
+        If GetCanPara() = False Then Exit Sub
         Me.ListViewCan1.Items(0).SubItems(1).Text = mCanBaud.ToString()
         Me.ListViewCan1.Items(1).SubItems(1).Text = mCanMode.ToString()
         If Val(mType) > 301 Then
@@ -460,7 +469,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Public Sub GetCanPara()
+    Public Function GetCanPara() As Boolean
 
         'get can baud
         Dim mUlong As UInt64 = 0
@@ -483,15 +492,15 @@ Partial Public Class frmMain
                     mCanBaud = mCanBaud * &H100& + mRecV.evData.c(2)
                 Else
                     MsgBox("Read para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Else
                 ' mWait already reported the timeout, so no second message is shown here.
-                Exit Sub
+                Exit Function
             End If
         Else
             MsgBox("Read para error")
-            Exit Sub
+            Exit Function
 
         End If
 
@@ -510,14 +519,14 @@ Partial Public Class frmMain
                     mCanMode = mRecV.evData.c(2)
                 Else
                     MsgBox("Read para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Else
-                Exit Sub
+                Exit Function
             End If
         Else
             MsgBox("Read para error")
-            Exit Sub
+            Exit Function
         End If
 
 
@@ -543,14 +552,14 @@ Partial Public Class frmMain
                     End If
                 Else
                     MsgBox("Read para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Else
-                Exit Sub
+                Exit Function
             End If
         Else
             MsgBox("Read para error")
-            Exit Sub
+            Exit Function
         End If
 
 
@@ -579,14 +588,14 @@ Partial Public Class frmMain
                             index += 1
                         Else
                             MsgBox("Read para error")
-                            Exit Sub
+                            Exit Function
                         End If
                     Else
-                        Exit Sub
+                        Exit Function
                     End If
                 Else
                     MsgBox("Read para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Next
             ' mCFG(31) holds the filter count, and ShowCFG is only called after every word is
@@ -594,5 +603,6 @@ Partial Public Class frmMain
             mCFG(31) = mCanFilter
             ShowCFG()
         End If
-    End Sub
+        Return True
+    End Function
 End Class

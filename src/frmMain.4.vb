@@ -9,7 +9,7 @@ Imports CANBlueConfig.ECan.ECANDll
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Public Sub SetCanPara()
+    Public Function SetCanPara() As Boolean
         Dim rByte(7) As Byte
         Dim total As ULong = 0
 
@@ -46,16 +46,16 @@ Partial Public Class frmMain
                 If (mRecV.evData.c(0) = 6 And mRecV.evData.c(1) = 2) Then
                 Else
                     MsgBox("Set para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Else
-                ' A wait that ends without a reply exits with no message; the steps below are
-                ' skipped.
-                Exit Sub
+                ' mWait has already reported the timeout, so this exits with no second message; the
+                ' steps below are skipped.
+                Exit Function
             End If
         Else
             MsgBox("Set para error")
-            Exit Sub
+            Exit Function
         End If
         '*******CAN Mode*********************
         rByte(7) = gHDSN(0)
@@ -74,14 +74,14 @@ Partial Public Class frmMain
                     mCanMode = mRecV.evData.c(2)
                 Else
                     MsgBox("Set para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Else
-                Exit Sub
+                Exit Function
             End If
         Else
             MsgBox("Set para error")
-            Exit Sub
+            Exit Function
         End If
         '*******CAN Filter Group*********************
         If Val(mType) > 301 Then
@@ -117,14 +117,14 @@ Partial Public Class frmMain
                     mCanFilter = mRecV.evData.c(2)
                 Else
                     MsgBox("Set para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Else
-                Exit Sub
+                Exit Function
             End If
         Else
             MsgBox("Set para error")
-            Exit Sub
+            Exit Function
         End If
 
         '*******CAN Filter *********************
@@ -150,14 +150,14 @@ Partial Public Class frmMain
                         If (mRecV.evData.c(0) = 9 And mRecV.evData.c(1) = 2) Then
                         Else
                             MsgBox("Set para error")
-                            Exit Sub
+                            Exit Function
                         End If
                     Else
-                        Exit Sub
+                        Exit Function
                     End If
                 Else
                     MsgBox("Set para error")
-                    Exit Sub
+                    Exit Function
                 End If
             Next i
         End If
@@ -178,14 +178,17 @@ Partial Public Class frmMain
                 If (mRecV.evData.c(0) = &HA) Then
                 Else
                     MsgBox("Set para error")
-                    Exit Sub
+                    Exit Function
                 End If
+            Else
+                Exit Function
             End If
         Else
             MsgBox("Set para error")
-            Exit Sub
+            Exit Function
         End If
-    End Sub
+        Return True
+    End Function
 
     Private Sub TreeViewDevices_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewDevices.AfterSelect
         labItems.Text = e.Node.Text
@@ -302,17 +305,20 @@ Partial Public Class frmMain
         BlueComm("AT")
         ' This firmware path waits for "OK" followed by CR LF; the _42 path waits for "OK" alone.
         If mWaitAtAck("OK" & vbCrLf) = False Then
+            isUpLoad = False
             MsgBox("Over time")
             Exit Function
         End If
         BlueComm("AT+NAME=" & ListViewComm.Items(0).SubItems.Item(1).Text)
         If mWaitAtAck("OK" & vbCrLf) = False Then
+            isUpLoad = False
             MsgBox("Over time")
             Exit Function
         End If
 
         BlueComm("AT+PSWD=" & ListViewComm.Items(1).SubItems.Item(1).Text)
         If mWaitAtAck("OK" & vbCrLf) = False Then
+            isUpLoad = False
             MsgBox("Over time")
             Exit Function
         End If
@@ -320,6 +326,7 @@ Partial Public Class frmMain
         ' The module UART is fixed at 115200 whatever the form shows.
         BlueComm("AT+UART=115200,0,0")
         If mWaitAtAck("OK" & vbCrLf) = False Then
+            isUpLoad = False
             MsgBox("Over time")
             Exit Function
         End If
@@ -329,10 +336,11 @@ Partial Public Class frmMain
         ' CanIoCtl.
         Threading.Thread.Sleep(1000)
         isUpLoad = False
-        SetCanPara()
+        If SetCanPara() = False Then Exit Function
         ' Setting 100 lets the next progress tick hide the bar.
         processValue = 100
         MsgBox("down Param Success!")
+        Return True
     End Function
 
     Function DownLoadPara_42() As Boolean
@@ -346,11 +354,13 @@ Partial Public Class frmMain
         BlueTestMode(1)
         BlueComm("AT")
         If mWaitAtAck("OK") = False Then
+            isUpLoad = False
             MsgBox("Over time")
             Exit Function
         End If
         BlueComm("AT+NAME=" & ListViewComm.Items(0).SubItems.Item(1).Text)
         If mWaitAtAck("OK") = False Then
+            isUpLoad = False
             MsgBox("Over time")
             Exit Function
         End If
@@ -358,9 +368,10 @@ Partial Public Class frmMain
         BlueSetOff()
         Threading.Thread.Sleep(1000)
         isUpLoad = False
-        SetCanPara()
+        If SetCanPara() = False Then Exit Function
         processValue = 100
         MsgBox("down Param Success!")
+        Return True
     End Function
     Private Sub txtComEdit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtComEdit.TextChanged
         Dim oldValue, oldValue2 As String

@@ -98,9 +98,17 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The new row lands at index mFilterGroup_V3, so the counter must equal the row count. Start
-    ''' and stop text are kept as typed and parsed as hex in refresh_Filter.
+    ''' and stop text are kept as typed and parsed as hex in refresh_Filter, so a row whose text
+    ''' does not parse is not added.
     ''' </summary>
     Private Sub btnAddFilter_V3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFilter_V3.Click
+        Try
+            Convert.ToUInt32(txtStartID_V3.Text, 16)
+            Convert.ToUInt32(txtStopID_V3.Text, 16)
+        Catch
+            MsgBox("Filter ID error")
+            Exit Sub
+        End Try
         Me.lvFilter_V3.Items.Add(cmbFilterMode_V3.Text)
         Me.lvFilter_V3.Items(mFilterGroup_V3).SubItems.Add(txtStartID_V3.Text)
         Me.lvFilter_V3.Items(mFilterGroup_V3).SubItems.Add(txtStopID_V3.Text)

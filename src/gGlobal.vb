@@ -79,10 +79,9 @@ Module gGlobal
                 End If
                 '将tStr(i)全部转换成大写，并与mContent比较
                 rStr = tStr(i).ToUpper
-                ' Keys match by prefix, so "num" would also match a line "number=..." that comes
-                ' first. The value starts one character after the key, which assumes "=" follows
-                ' directly. Example: "SN=1234" gives "1234".
-                If rStr.StartsWith(mContent) Then '如果是以指定的字符串开头
+                ' The key must be followed directly by "=", and the value starts after it. Example:
+                ' "SN=1234" gives "1234".
+                If rStr.StartsWith(mContent & "=") Then '如果是以指定的字符串开头
                     '将项目中的数据部分取出
                     Return tStr(i).Substring(mContent.Length + 1)
                 End If

@@ -2,7 +2,8 @@
  * library (built as libECanUsb.so) with only the entry points CANBlueConfig calls. It keeps the
  * adapter's Bluetooth and CAN parameters in memory (canOpen sets them to their defaults), answers
  * the command frames of canIoctl 0x40000040 with events, and loops the frames given to canSend
- * back to canReadT.
+ * back to canReadT; canSend refuses a batch (status 1, transmit queue full) that would put more
+ * frames than canOpen's transmit queue size on the adapter before canReadT takes them.
  * Settings: CANBLUE_BOARDID (board id text, "none" for no adapter), CANBLUE_HDSN (hardware
  * serial in hex). */
 #include <stdint.h>
@@ -20,7 +21,7 @@ typedef struct { uint32_t id; uint8_t len, reserved[3], data[8]; } evmsg_t;
 static evmsg_t events[QUEUE];
 static unsigned ev_head, ev_tail;
 static cmsg_t frames[QUEUE];
-static unsigned fr_head, fr_tail;
+static unsigned fr_head, fr_tail, tx_size;
 
 static char name[64], pswd[16], text[1024];
 static const char *addr = "98d3:31:fd5a17";
@@ -101,6 +102,10 @@ static void command(uint64_t arg) {
         at_command(text);
         return;
     case 6:
+        if (write && get32(c + 2) > 14) { /* off the 0-14 list of baud codes: refused */
+            c[1] = 0xFF;
+            break;
+        }
         if (write) baud = get32(c + 2);
         put32(c + 2, baud);
         break;
@@ -123,6 +128,7 @@ static void command(uint64_t arg) {
 
 int canOpen(uint32_t index, uint32_t type, uint32_t txq, uint32_t rxq, uint32_t txto, uint32_t rxto, uint32_t *handle) {
     *handle = 1;
+    tx_size = txq;
     ev_head = ev_tail = fr_head = fr_tail = 0;
     strcpy(name, "CANBlue");
     strcpy(pswd, "1234");
@@ -166,6 +172,8 @@ int canReadT(uint32_t handle, uint32_t channel, cmsg_t *msg, uint32_t *len, void
 }
 
 int canSend(uint32_t handle, uint32_t channel, const cmsg_t *msg, uint32_t *len) {
+    if (fr_head - fr_tail + *len > tx_size)
+        return 1; /* transmit queue full */
     for (uint32_t i = 0; i < *len; i++)
         frames[fr_head++ % QUEUE] = msg[i];
     return 0;

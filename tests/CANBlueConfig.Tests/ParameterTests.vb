@@ -38,7 +38,7 @@ Public Class ParameterTests
             AddFilter(screen, "Extended", "100", "1FF")
             AddFilter(screen, "Standard", "7", "8")
             screen.Click("btnDownLoad")
-            Assert.Equal("down Param Success!", screen.Messages.Last())
+            Assert.Equal({"down Param Success!", "Download data Success!"}, screen.Messages.Skip(screen.Messages.Count - 2))
 
             ' What the window holds now differs from the adapter, so UpLoad must read it all back.
             screen.Form.lvFilter_V3.Items(0).Selected = True
@@ -94,6 +94,25 @@ Public Class ParameterTests
             screen.Click("btnDownLoad")
             screen.Click("btnUpLoad")
             Assert.Equal("data error", screen.Messages.Last())
+
+            ' The stopped UpLoad gives the Bluetooth test back the bytes it receives.
+            screen.Choose("BlueTooth Test")
+            screen.Form.chkEnableBluetest.Checked = True
+            screen.Form.txtBlueTestSend.Text = "AB"
+            screen.Click("btnBlueTestSend")
+            screen.Until(Function() screen.Form.txtBlueTestRec.Text = "41 42 ")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DownLoadOfABaudTheAdapterRefusesIsNoSuccess()
+        Using screen As New Screen()
+            screen.Connect()
+            screen.Click("btnUpLoad")
+            screen.Choose("CAN Param")
+            Edit(screen, screen.Form.ListViewCan1, 0, "15")
+            screen.Click("btnDownLoad")
+            Assert.Equal("Set para error", screen.Messages.Last())
         End Using
     End Sub
 
@@ -127,6 +146,8 @@ Public Class ParameterTests
             Assert.Equal("1", screen.Form.ListViewCan1.Items(2).SubItems(1).Text)
             AddFilter(screen, "Standard", "7", "8")
             AddFilter(screen, "Extended", "100", "1FF")
+            AddFilter(screen, "Standard", "", "8")
+            Assert.Equal("Filter ID error", screen.Messages.Last())
             Assert.Equal("2", screen.Form.txtFilterGroup.Text)
             screen.Form.lvFilter_V3.Items(0).Selected = True
             screen.Click("btnDelFilter_V3")

@@ -49,6 +49,26 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
+    Public Sub CanTestKeepsFramesQueuedWhileTheAdapterQueueIsFull()
+        Dim handle As UInteger
+        ECan.ECANDll.CanOpen(0, 3, 1000, 1000, 100, 100, handle)
+        Dim can As New ComProc()
+        For id As UInteger = 0 To 1009
+            can.gSendMsgBuf(id) = New ECan.CMSG_T With {.ID = id, .Data = New Byte(7) {}}
+        Next
+        can.gSendMsgBufHead = 1010
+        ' The adapter takes 1000 frames; the batches it refuses wait until the bus has been read.
+        For i As Integer = 1 To 70
+            can.SendTime()
+        Next
+        For i As Integer = 1 To 5
+            can.RecTime()
+            can.SendTime()
+        Next
+        Assert.Equal(Enumerable.Range(0, 1010).Select(Function(id) CUInt(id)), can.gRecMsgBuf.Take(CInt(can.gRecMsgBufHead)).Select(Function(frame) frame.ID))
+    End Sub
+
+    <Fact>
     Public Sub MessageStatusDescribesFramesAndBusEvents()
         Dim frame As New MessageStatus.TPCANMsg With {.ID = &H7FF, .LEN = 2, .DATA = {&H1, &HAB, 0, 0, 0, 0, 0, 0}}
         Dim status As New MessageStatus(frame, New MessageStatus.TPCANTimestamp With {.millis = 1500, .micros = 250}, 0)
