@@ -32,8 +32,8 @@ Partial Public Class frmMain
         mCan = New ComProc
 
 
-        ' The upper bound is 7, so this gives the eight data bytes 0 to 7 that txtData0 to
-        ' txtData7 edit.
+        ' The upper bound is 7, so this gives the eight event data bytes 0 to 7 that mWait clears
+        ' before each command reply.
         ReDim mRecV.evData.c(7)
 
 

@@ -97,9 +97,9 @@ Partial Public Class frmMain
     Dim isUpLoad As Boolean = False
 #End Region
 
-#Region "CAN 屏蔽 22nd add"
+#Region "CAN 屏蔽"
 
-#Region "屏蔽函数 23rd add"
+#Region "屏蔽函数"
     ''' <summary>
     ''' These are UInt32. With VB's default overflow checking, assigning a negative Integer to them
     ''' throws OverflowException instead of wrapping.
@@ -116,11 +116,11 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region "29th add for BlueTooth TEST sending and receiving string"
+#Region "BlueTooth TEST sending and receiving string"
     Dim BlueTestRecStr As String = ""
 #End Region
 
-#Region "===31st add for *.bin"
+#Region "CAN TEST baud rate"
     ''' <summary>
     ''' A Byte holds only 0 to 255, so this cannot store a bit rate such as 500000 directly.
     ''' </summary>
@@ -128,7 +128,7 @@ Partial Public Class frmMain
     Dim m_connect As Byte = 0
 #End Region
 
-#Region "===35th Add, Vbar"
+#Region "Progress bar"
     Dim processValue As Integer = 0
 #End Region
 
