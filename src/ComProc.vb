@@ -7,7 +7,7 @@ Public Class ComProc
     ''' Slots 0 to REC_MSG_BUF_MAX - 1 are used, because the head wraps to 0 when it reaches
     ''' REC_MSG_BUF_MAX.
     ''' </summary>
-    Public gRecMsgBuf(1000000) As ECan.CMSG_T
+    Public gRecMsgBuf(REC_MSG_BUF_MAX) As ECan.CMSG_T
     ''' <summary>
     ''' ReadMessages advances only the head, which marks the next slot to write; the tail is left
     ''' for the reader of the buffer.
@@ -19,7 +19,7 @@ Public Class ComProc
     ''' <summary>
     ''' The send queue is empty when head equals tail; frames are taken from the tail.
     ''' </summary>
-    Public gSendMsgBuf(100000) As ECan.CMSG_T
+    Public gSendMsgBuf(SEND_MSG_BUF_MAX) As ECan.CMSG_T
     Public gSendMsgBufHead As UInteger = 0 '指向队列头
     Public gSendMsgBufTail As UInteger = 0 '指向队列尾
 

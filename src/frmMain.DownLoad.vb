@@ -39,7 +39,7 @@ Partial Public Class frmMain
         For i = 0 To 7
             total = total * 256 + rByte(7 - i)
         Next
-        If CanIoCtl(0, 1, &H40000040UI, total) = 0 Then
+        If CanIoCtl(0, 1, &H40000040UI, total) = PCAN_ERROR_OK Then
             If mWait(&H40000040UI) Then
                 ' The device must echo the command and sub-command in its reply; anything else
                 ' counts as a failure.
@@ -67,7 +67,7 @@ Partial Public Class frmMain
         For i = 0 To 7
             total = total * 256 + rByte(7 - i)
         Next
-        If CanIoCtl(0, 1, &H40000040UI, total) = 0 Then
+        If CanIoCtl(0, 1, &H40000040UI, total) = PCAN_ERROR_OK Then
             If mWait(&H40000040UI) Then
                 If (mRecV.evData.c(0) = 7 And mRecV.evData.c(1) = 2) Then
                     ' The mode the device reports back is stored, not the value typed.
@@ -111,7 +111,7 @@ Partial Public Class frmMain
         For i = 0 To 7
             total = total * 256 + rByte(7 - i)
         Next
-        If CanIoCtl(0, 1, &H40000040UI, total) = 0 Then
+        If CanIoCtl(0, 1, &H40000040UI, total) = PCAN_ERROR_OK Then
             If mWait(&H40000040UI) Then
                 If (mRecV.evData.c(0) = 8 And mRecV.evData.c(1) = 2) Then
                     mCanFilter = mRecV.evData.c(2)
@@ -145,7 +145,7 @@ Partial Public Class frmMain
                 For j = 0 To 7
                     total = total * 256 + rByte(7 - j)
                 Next
-                If CanIoCtl(0, 1, &H40000040UI, total) = 0 Then
+                If CanIoCtl(0, 1, &H40000040UI, total) = PCAN_ERROR_OK Then
                     If mWait(&H40000040UI) Then
                         If (mRecV.evData.c(0) = 9 And mRecV.evData.c(1) = 2) Then
                         Else
@@ -173,7 +173,7 @@ Partial Public Class frmMain
         For i = 0 To 7
             total = total * 256 + rByte(7 - i)
         Next
-        If CanIoCtl(0, 1, &H40000040UI, total) = 0 Then
+        If CanIoCtl(0, 1, &H40000040UI, total) = PCAN_ERROR_OK Then
             If mWait(&H40000040UI) Then
                 If (mRecV.evData.c(0) = &HA) Then
                 Else
@@ -514,7 +514,7 @@ Partial Public Class frmMain
 
             var = mCan.gRecMsgBuf(mCan.gRecMsgBufTail)
             mCan.gRecMsgBufTail += 1
-            If mCan.gRecMsgBufTail >= 1000000 Then mCan.gRecMsgBufTail = 0
+            If mCan.gRecMsgBufTail >= ComProc.REC_MSG_BUF_MAX Then mCan.gRecMsgBufTail = 0
 
             rstr = "Rec: "
 
@@ -594,7 +594,7 @@ Partial Public Class frmMain
         For i = 0 To 7
             total = total * 256 + rByte(7 - i)
         Next
-        If CanIoCtl(0, 1, &H40000040UI, total) = 0 Then
+        If CanIoCtl(0, 1, &H40000040UI, total) = PCAN_ERROR_OK Then
             If mWait(&H40000040UI) Then
                 If (mRecV.evData.c(0) = 11) Then
                 Else

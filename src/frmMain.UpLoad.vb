@@ -9,7 +9,7 @@ Partial Public Class frmMain
     Public Sub GethdSN()
         Dim mUlong As UInt64
         Dim OutInfo As String = ""
-        If ECANDll.CanIoCtl(0, 1, &H22, mUlong) = ECANStatus.PCAN_ERROR_OK Then
+        If ECANDll.CanIoCtl(0, 1, ECANDll.ECAN_IOCTL_GET_hdSN, mUlong) = ECANStatus.PCAN_ERROR_OK Then
             mUlong = Convert.ToUInt64(mUlong Mod &H8000000000000000)
             ' Bytes are taken lowest first, so gHDSN(0) is the low byte of the serial and the one
             ' placed in every command frame. gHDSN must already hold 8 bytes.
