@@ -134,7 +134,6 @@ Public Class ComProc
         ' Sends a batch of up to 15 frames. With 4 queued, the loop stops after the fourth and
         ' sendLen is 4.
         For SendCount As Integer = 0 To 14
-            ReDim MsgArrays(SendCount).Data(8)
             MsgArrays(SendCount).Data = gSendMsgBuf(gSendMsgBufTail).Data
             MsgArrays(SendCount).ID = gSendMsgBuf(gSendMsgBufTail).ID
             MsgArrays(SendCount).Len = gSendMsgBuf(gSendMsgBufTail).Len

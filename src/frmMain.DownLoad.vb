@@ -292,8 +292,6 @@ Partial Public Class frmMain
     End Sub
 
     Function DownLoadPara_05() As Boolean
-        Dim td(200) As Byte
-        Dim rstr(100) As String
         '下载所有蓝牙配置到模块
         isUpLoad = True
         ProcessBar("Downloading......", 1500)
@@ -344,8 +342,6 @@ Partial Public Class frmMain
     End Function
 
     Function DownLoadPara_42() As Boolean
-        Dim td(200) As Byte
-        Dim rstr(100) As String
         '下载所有蓝牙配置到模块
         isUpLoad = True
         ProcessBar("Downloading......", 1500)
@@ -503,8 +499,6 @@ Partial Public Class frmMain
         Dim var As CMSG_T
         Dim i As Integer
         Dim rstr, tstr As String
-
-        var = New CMSG_T()
 
         Dim c As Integer
         'Read the queue

@@ -8,7 +8,6 @@ Partial Public Class frmMain
 
     Public Sub GethdSN()
         Dim mUlong As UInt64
-        Dim OutInfo As String = ""
         If ECANDll.CanIoCtl(0, 1, ECANDll.ECAN_IOCTL_GET_hdSN, mUlong) = ECANStatus.PCAN_ERROR_OK Then
             mUlong = Convert.ToUInt64(mUlong Mod &H8000000000000000)
             ' Bytes are taken lowest first, so gHDSN(0) is the low byte of the serial and the one
@@ -16,7 +15,6 @@ Partial Public Class frmMain
             For i As Integer = 0 To 7
                 gHDSN(i) = Convert.ToByte(mUlong Mod &H100)
                 mUlong = mUlong \ &H100
-                OutInfo = OutInfo & " " & Hex(gHDSN(i))
             Next
             'check if oem devise.
             If gHDSN(2) = &H15 Then
