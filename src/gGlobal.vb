@@ -24,7 +24,7 @@ Module gGlobal
     ''' </summary>
     Private Function ReadIniFile(ByVal fileName As String) As String
         If File.Exists(fileName) Then
-            Return Gglobal.ReadFile(filename)
+            Return gGlobal.ReadFile(fileName)
         Else
             Return ""
         End If
@@ -37,9 +37,9 @@ Module gGlobal
         '格式是mContent=.....,且mContent一定要放在一行中
         Dim mStr As String = ""
         ' The file is read again on every call, so loading one .cfg reads it once per key.
-        mStr = Gglobal.ReadIniFile(fileName) '读取指定的参数项目
+        mStr = gGlobal.ReadIniFile(fileName) '读取指定的参数项目
         If mStr <> "" Then
-            Return Gglobal.ReadFromString(mStr, mItem, mContent)  '读取指定的参数项目的内容
+            Return gGlobal.ReadFromString(mStr, mItem, mContent)  '读取指定的参数项目的内容
         Else
             Return ""
         End If
