@@ -461,7 +461,7 @@ Partial Public Class frmMain
         var = New CMSG_T With {.Data = New Byte(7) {}, _
                                .Reserved = New Byte(1) {}}
         var.ID = Convert.ToUInt32(txtID.Text, 16)
-        var.Len = Convert.ToByte(nudLength.Value)
+        var.Len = nudLength.Value
         If chbExtended.Checked Then
             ' Extended frames are flagged by bit 0x20000000 in the ID; ReadMessages decodes the
             ' same bit.

@@ -9,11 +9,11 @@ Partial Public Class frmMain
     Public Sub GethdSN()
         Dim mUlong As UInt64
         If ECANDll.CanIoCtl(0, 1, ECANDll.ECAN_IOCTL_GET_hdSN, mUlong) = ECANStatus.PCAN_ERROR_OK Then
-            mUlong = Convert.ToUInt64(mUlong Mod &H8000000000000000)
+            mUlong = mUlong Mod &H8000000000000000
             ' Bytes are taken lowest first, so gHDSN(0) is the low byte of the serial and the one
             ' placed in every command frame. gHDSN must already hold 8 bytes.
             For i As Integer = 0 To 7
-                gHDSN(i) = Convert.ToByte(mUlong Mod &H100)
+                gHDSN(i) = mUlong Mod &H100
                 mUlong = mUlong \ &H100
             Next
             'check if oem devise.
@@ -100,7 +100,7 @@ Partial Public Class frmMain
             ' Packs mCode into one 64-bit value with mCode(0) as the lowest byte and mCode(7) as
             ' the highest. The command number sits in the low byte and the serial byte in the top
             ' byte, so command 1 with gHDSN(0) = &H12 gives &H1200000000000001.
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         'write bullal config
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
@@ -124,7 +124,7 @@ Partial Public Class frmMain
         mCode(0) = 2
         mUlong = 0
         For j As Int16 = 0 To 7
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         'write bullal config
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
@@ -147,7 +147,7 @@ Partial Public Class frmMain
         mCode(1) = en
         mUlong = 0
         For j As Int16 = 0 To 7
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         'write bullal config
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
@@ -182,7 +182,7 @@ Partial Public Class frmMain
             Next
             mUlong = 0
             For j As Integer = 0 To 7
-                mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+                mUlong = mUlong * &H100 + mCode(7 - j)
             Next
             If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
                 If (mWait(&H40000040) = True) Then
@@ -206,7 +206,7 @@ Partial Public Class frmMain
         mCode(1) = slen
         mUlong = 0
         For j As Integer = 0 To 7
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
             If (mWait(&H40000040) = True) Then
@@ -477,7 +477,7 @@ Partial Public Class frmMain
         mCode(1) = 1
         mUlong = 0
         For j As Integer = 0 To 7
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
             If (mWait(&H40000040) = True) Then
@@ -509,7 +509,7 @@ Partial Public Class frmMain
         mCode(1) = 1
         mUlong = 0
         For j As Integer = 0 To 7
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
             If (mWait(&H40000040) = True) Then
@@ -535,7 +535,7 @@ Partial Public Class frmMain
         mCode(1) = 1
         mUlong = 0
         For j As Integer = 0 To 7
-            mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+            mUlong = mUlong * &H100 + mCode(7 - j)
         Next
         If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
             If (mWait(&H40000040) = True) Then
@@ -574,7 +574,7 @@ Partial Public Class frmMain
                 mCode(2) = i
                 mUlong = 0
                 For j As Byte = 0 To 7
-                    mUlong = Convert.ToUInt64(mUlong * &H100 + mCode(7 - j))
+                    mUlong = mUlong * &H100 + mCode(7 - j)
                 Next
                 If ECANDll.CanIoCtl(0, 1, &H40000040, mUlong) = ECANStatus.PCAN_ERROR_OK Then
                     If (mWait(&H40000040) = True) Then
